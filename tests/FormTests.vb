@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports Microsoft.VisualBasic.ApplicationServices
+Imports Scheduler.My
 Imports Xunit
 
 Public Class FormTests
@@ -7,9 +8,31 @@ Public Class FormTests
 
     <Fact>
     Public Sub StartMakesForm1TheMainForm()
-        Dim app = Global.Scheduler.My.MyProject.Application
+        Dim app = MyProject.Application
         app.GetType().GetMethod("OnCreateMainForm", Hidden).Invoke(app, Nothing)
         Dim main = GetType(WindowsFormsApplicationBase).GetProperty("MainForm", Hidden).GetValue(app)
-        Assert.Same(Global.Scheduler.My.MyProject.Forms.Form1, main)
+        Assert.Same(MyProject.Forms.Form1, main)
+    End Sub
+
+    ' Form1 shown as the program shows it, then its second button clicked.
+    Private Shared Function OpenForm7() As Form1
+        Dim form1 = MyProject.Forms.Form1
+        form1.Show()
+        form1.Button2.PerformClick()
+        Return form1
+    End Function
+
+    <Fact>
+    Public Sub Form1Button1ShowsForm6()
+        MyProject.Forms.Form1.Show()
+        MyProject.Forms.Form1.Button1.PerformClick()
+        Assert.True(MyProject.Forms.Form6.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Form1Button2HidesForm1AndShowsForm7()
+        Dim form1 = OpenForm7()
+        Assert.False(form1.Visible)
+        Assert.True(MyProject.Forms.Form7.Visible)
     End Sub
 End Class
