@@ -35,4 +35,22 @@ Public Class FormTests
         Assert.False(form1.Visible)
         Assert.True(MyProject.Forms.Form7.Visible)
     End Sub
+
+    <Fact>
+    Public Sub Form7BackShowsForm1AndClosesForm7()
+        Dim form1 = OpenForm7()
+        Dim form7 = MyProject.Forms.Form7
+        form7.Button2.PerformClick()
+        Assert.True(form1.Visible)
+        Assert.True(form7.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub Form7ExitClosesForm1AndForm7()
+        Dim form1 = OpenForm7()
+        Dim form7 = MyProject.Forms.Form7
+        form7.Button1.PerformClick()
+        Assert.True(form1.IsDisposed)
+        Assert.True(form7.IsDisposed)
+    End Sub
 End Class
